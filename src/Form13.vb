@@ -17,9 +17,15 @@ Public Class Form13
     Dim sosu(26) As Integer
     Dim rnd As New Random()
     Dim fatai As Integer
+    ''' <summary>
+    ''' The drill whose problem this window shows and explains. Form53 gives Form51.
+    ''' </summary>
+    Protected Overridable Function mondai() As Form
+        Return Form11
+    End Function
     Private Sub form13_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        ' Form11.PictureBox1 must already hold an image when this form loads.
-        Dim img As New Bitmap(Form11.PictureBox1.Image)
+        ' The drill's PictureBox1 must already hold an image when this form loads.
+        Dim img As New Bitmap(CType(mondai().Controls("PictureBox1"), PictureBox).Image)
         g13.InterpolationMode = Drawing2D.InterpolationMode.HighQualityBicubic
         ' The image is scaled to 350×120, and only its left 214 pixels fit in img13.
         g13.DrawImage(img, 0, 0, 350, 120)
@@ -29,21 +35,22 @@ Public Class Form13
         Dim a1, a2, b1, b2, f1, f2, s1, s2, kota1, kota2, i, gysou As Integer
         Dim fa1, fa2, ba1, ba2, da1, da2, uhen1, uhen2 As Integer
         Dim moji_f1, moji_f2, moji_b1, moji_b2, moji1, moji2, moji11, moji22 As String
-        ' These values are read from Form11 each time the button is clicked.
-        a1 = Form11.fa1
-        b1 = Form11.ba1
-        a2 = Form11.fa2
-        b2 = Form11.ba2
-        moji_f1 = Form11.f1
-        moji_f2 = Form11.f2
-        moji_b1 = Form11.b1
-        moji_b2 = Form11.b2
+        ' These values are read from the drill each time the button is clicked.
+        Dim m As Object = mondai()
+        a1 = m.fa1
+        b1 = m.ba1
+        a2 = m.fa2
+        b2 = m.ba2
+        moji_f1 = m.f1
+        moji_f2 = m.f2
+        moji_b1 = m.b1
+        moji_b2 = m.b2
 
 
-        kota1 = Form11.kota1
-        kota2 = Form11.kota2
-        da1 = Form11.da1
-        da2 = Form11.da2
+        kota1 = m.kota1
+        kota2 = m.kota2
+        da1 = m.da1
+        da2 = m.da2
 
         gg.FillRectangle(Brushes.White, 0, 0, PictureBox1.Width, PictureBox1.Height)
         PictureBox1.Image = canvas
@@ -158,7 +165,7 @@ Public Class Form13
         ggb.FillRectangle(Brushes.White, 0, 0, 1000, 160)
         ggb.DrawString("=", fnt, Brushes.Black, 297, 7)
         ggb.DrawString("y", fntmoji, Brushes.Black, 266, 0)
-        ' The value shown comes from Form11.kota2 and is not computed as ba1/fa1 here.
+        ' The value shown comes from the drill's kota2 and is not computed as ba1/fa1 here.
         ggb.DrawString(kota2.ToString(), fnt, Brushes.Black, 328, 7)
         gg.DrawImage(rutovas, 10, 205, 400, 250)
 

@@ -463,8 +463,8 @@ Public Class Form21
                 kaitogomati()
                 Label13.Text = (Integer.Parse(Label13.Text) + 1).ToString()
                 If CheckBox1.Checked = True Then
-                    Form13.Show()
-                    Form13.Focus()
+                    Form23.Show()
+                    Form23.Focus()
                 End If
             End If
 

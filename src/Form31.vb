@@ -421,8 +421,8 @@ Public Class Form31
                 kaitogomati()
                 Label13.Text = (Integer.Parse(Label13.Text) + 1).ToString
                 If CheckBox1.Checked Then
-                    Form13.Show()
-                    Form13.Focus()
+                    Form33.Show()
+                    Form33.Focus()
                 End If
             End If
         End If

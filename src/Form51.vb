@@ -494,8 +494,8 @@ sinki2:
         Dim myFont2 As New Font("Times New Roman", 40, FontStyle.Bold Or FontStyle.Italic)
 
         If uekai = 3 Then
-            ' With both boxes empty, nothing is marked or counted, and the check button stays up.
-            If TextBox5.Text = "" And TextBox3.Text = "" Then
+            ' With either box empty, nothing is marked or counted, and the check button stays up.
+            If TextBox5.Text = "" OrElse TextBox3.Text = "" Then
                 Button1.Hide()
                 Button2.Show()
                 Return
