@@ -50,6 +50,7 @@ Public Class Form11
 
         Button4.Hide()
         Button5.Hide()
+        Button2.Hide()
     End Sub
 
     Private Sub Button3_Click(sender As Object, e As EventArgs) Handles Button3.Click
@@ -165,10 +166,11 @@ Public Class Form11
         Next
         fa2 /= yaku
         ba2 /= yaku
-        ' Keeps the two rows from being the same equation. -1 jumps to 1 so the x coefficient
-        ' never becomes 0. The nudge can create a common factor, so the row is reduced again. For
-        ' example, (1,2) becomes (2,2), which reduces to (1,1).
-        If fa1 = fa2 And ba1 = ba2 Then
+        ' Keeps the two rows from being the same line, as when one row is the other times -1.
+        ' -1 jumps to 1 so the x coefficient never becomes 0. The nudge can create a common
+        ' factor, so the row is reduced again. For example, (1,2) becomes (2,2), which reduces to
+        ' (1,1).
+        If fa1 * ba2 = ba1 * fa2 Then
             If fa2 = -1 Then
                 fa2 += 2
             Else

@@ -64,6 +64,7 @@ Public Class Form21
         kaisetu = False
         Button4.Hide()
         Button5.Hide()
+        Button2.Hide()
     End Sub
 
     ''' <summary>

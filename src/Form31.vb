@@ -91,6 +91,7 @@ Public Class Form31
         kaisetu = False
         Button4.Hide()
         Button5.Hide()
+        Button2.Hide()
     End Sub
     Private Sub Button3_Click(sender As Object, e As EventArgs) Handles Button3.Click
 

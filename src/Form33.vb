@@ -313,8 +313,8 @@ Public Class Form33
         End If
         ggb.DrawString("y", fntmoji, Brushes.Black, 65 + sf1, 0)
         ggb.DrawString(")", fnt, Brushes.Black, 65 + sf1 + 31, 7)
-        ggb.DrawString(b1, fnt, Brushes.Black, 65 + sf1 + 31 + 20, 7)
-        sf2 = (b1.Length * 28) + 65 + sf1 + 31 + 20
+        ggb.DrawString(b2, fnt, Brushes.Black, 65 + sf1 + 31 + 20, 7)
+        sf2 = (b2.Length * 28) + 65 + sf1 + 31 + 20
         ggb.DrawString("y", fntmoji, Brushes.Black, sf2, 0)
         ggb.DrawString("=" + da2.ToString, fnt, Brushes.Black, sf2 + 31, 7)
         gg.DrawImage(rutovas, 0, 115, 400, 250)

@@ -76,6 +76,7 @@ Public Class Form41
         kotafugoa = 1
         kotafugob = 1
         Button4.Hide()
+        Button2.Hide()
         Button1.Text = "問題表示"
         TextBox1.Hide()
         TextBox2.Hide()

@@ -82,6 +82,7 @@ Public Class Form51
         kaisetu = False
         Button4.Hide()
         Button5.Hide()
+        Button2.Hide()
 
     End Sub
 
@@ -213,13 +214,12 @@ Public Class Form51
             If kota2 - kotax2 = 0 Then
                 kotax2 = kota2 - 2
             End If
-            ' Equal kotax1 and kotax2 would produce the same equation twice, which has no single
-            ' solution.
-            If kotax1 = kotax2 Then
+            If kota2 + kotax1 = 0 Then
                 kotax1 = kotax1 + 1
             End If
-
-            If kota2 + kotax1 = 0 Then
+            ' Equal kotax1 and kotax2 would produce the same equation twice, which has no single
+            ' solution. This comes after the nudge above, which can make them equal.
+            If kotax1 = kotax2 Then
                 kotax1 = kotax1 + 1
             End If
 

@@ -1,5 +1,6 @@
 ''' <summary>
-''' A wrong answer opens the drill's own 解き方 window; one empty box leaves the problem ungraded.
+''' A wrong answer opens the drill's own 解き方 window; one empty box leaves the problem ungraded;
+''' no drawn pair of equations is one line; 答え合わせ waits for 問題表示.
 ''' </summary>
 Public Class SlipTests
     <Theory>
@@ -34,6 +35,43 @@ Public Class SlipTests
                    Assert.Equal(1, d.monsu)
                    Assert.True(d.Button2.Visible)
                    Assert.False(d.Button1.Visible)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Sub NoProblemIsTwoEquationsOfOneLine()
+        For Each drillName In {"Form11", "Form51"}
+            Ui.Run(Sub()
+                       Dim d As Form = CallByName(Forms(), drillName, CallType.Get)
+                       Dim o As Object = d
+                       d.Show()
+                       For i = 1 To 500
+                           o.monsu = 1
+                           Click(d, "Button1")
+                           Assert.False(o.fa1 * o.ba2 = o.ba1 * o.fa2,
+                                        $"{drillName}: {o.fa1}x{o.b1}y={o.da1}, {o.fa2}x{o.b2}y={o.da2}")
+                           Type(d, "TextBox5", 0)
+                           Type(d, "TextBox3", 0)
+                           Click(d, "Button2")
+                       Next
+                   End Sub)
+        Next
+    End Sub
+
+    <Theory>
+    <InlineData("Button1", "Form21")>
+    <InlineData("Button2", "Form31")>
+    <InlineData("Button3", "Form11")>
+    <InlineData("Button4", "Form41")>
+    <InlineData("Button5", "Form51")>
+    Sub CheckingBeforeTheFirstProblemLeavesTheDrillOpen(menuButton As String, drillName As String)
+        Ui.Run(Sub()
+                   Dim menu = Forms().Form1
+                   menu.Show()
+                   Click(menu, menuButton)
+                   Dim d As Form = CallByName(Forms(), drillName, CallType.Get)
+                   Click(d, "Button2")
+                   Assert.True(IsOpen(drillName))
                End Sub)
     End Sub
 End Class
