@@ -69,6 +69,7 @@ Public Class Form11
     End Sub
 
     Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
+        han = False
         kurikaito()
     End Sub
 
@@ -442,11 +443,12 @@ Public Class Form11
         If uekai = 3 Then
 
 
-            ' Button2 was hidden above, so it must be shown again when either answer is blank.
-            ' Nothing is scored in that case.
-            If TextBox5.Text = "" OrElse TextBox3.Text = "" Then
+            ' Button2 was hidden above, so it must be shown again when either answer is blank or
+            ' no number, such as a lone "-". Nothing is scored in that case, and Enter checks again.
+            If Not IsNumeric(TextBox5.Text) OrElse Not IsNumeric(TextBox3.Text) Then
                 Button1.Hide()
                 Button2.Show()
+                han = True
                 Exit Sub
             End If
 
@@ -501,8 +503,8 @@ Public Class Form11
 
     Private Sub TextBox3_KeyDown(sender As Object, e As KeyEventArgs) Handles TextBox3.KeyDown
         If e.KeyCode = Keys.Enter Then
-            ' han is true only until the first Enter checks the problem. A second Enter moves
-            ' focus to Button1 instead of scoring again.
+            ' han is true only until the problem is checked, by Enter or 答え合わせ. A second Enter
+            ' moves focus to Button1 instead of scoring again.
             If han = False Then
                 Button1.Focus()
                 Exit Sub
@@ -726,7 +728,8 @@ MessageBoxIcon.Information)
     End Sub
 
     Private Sub Button1_KeyDown(sender As Object, e As KeyEventArgs) Handles Button1.KeyDown
-        If e.KeyCode = Keys.Enter Then
+        If e.KeyCode = Keys.Enter AndAlso han Then
+            han = False
             kurikaito()
         End If
 

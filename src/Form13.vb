@@ -29,6 +29,7 @@ Public Class Form13
         g13.InterpolationMode = Drawing2D.InterpolationMode.HighQualityBicubic
         ' The image is scaled to 350×120, and only its left 214 pixels fit in img13.
         g13.DrawImage(img, 0, 0, 350, 120)
+        img.Dispose()
         PictureBox2.Image = img13
     End Sub
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click

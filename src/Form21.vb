@@ -86,6 +86,7 @@ Public Class Form21
     End Sub
 
     Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
+        han = False
         kurikaito()
     End Sub
 
@@ -434,10 +435,12 @@ Public Class Form21
         Dim f2 As New Font("Palatino Linotype", 40, FontStyle.Bold Or FontStyle.Italic)
 
         If uekai = 3 Then
-            ' A blank x or y leaves the problem unscored and restores the answer button.
-            If TextBox5.Text = "" OrElse TextBox3.Text = "" Then
+            ' A blank x or y, or one that is no number such as a lone "-", leaves the problem
+            ' unscored and restores the answer button and Enter.
+            If Not IsNumeric(TextBox5.Text) OrElse Not IsNumeric(TextBox3.Text) Then
                 Button1.Hide()
                 Button2.Show()
+                han = True
                 Return
             End If
             ' The text is compared with an Integer, so the comparison is numeric rather than
@@ -493,7 +496,7 @@ Public Class Form21
 
     Private Sub TextBox3_KeyDown(sender As Object, e As KeyEventArgs) Handles TextBox3.KeyDown
         If e.KeyCode = Keys.Enter Then
-            ' han is set when a problem is shown and cleared on the first Enter. A second Enter
+            ' han is set when a problem is shown and cleared when it is checked. A second Enter
             ' moves focus to Button1 instead of scoring again.
             If han = False Then
                 Button1.Focus()
@@ -715,10 +718,11 @@ Public Class Form21
 
 
     ''' <summary>
-    ''' Enter on Button1 calls kurikaito directly, without checking han.
+    ''' Enter on Button1 calls kurikaito only while han is set, as in the answer boxes.
     ''' </summary>
     Private Sub Button1_KeyDown(sender As Object, e As KeyEventArgs) Handles Button1.KeyDown
-        If e.KeyCode = Keys.Enter Then
+        If e.KeyCode = Keys.Enter AndAlso han Then
+            han = False
             kurikaito()
         End If
     End Sub

@@ -39,6 +39,7 @@ Public Class Form23
         ' The image is drawn 350 wide into the 214-wide img13, so only the left part of the scaled
         ' image is kept.
         g13.DrawImage(bmp, 0, 0, 350, 120)
+        bmp.Dispose()
 
         PictureBox2.Image = img13
 
@@ -430,7 +431,7 @@ Public Class Form23
         ' coefficients. The x displayed afterwards is still Form21.kota1.
         Select Case pattern
             Case 1
-                Xkekka = x1 - x2
+                Xkekka = x2 - x1
                 Ykekka = da2 - da1
 
             Case 2

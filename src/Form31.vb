@@ -109,6 +109,7 @@ Public Class Form31
         End If
     End Sub
     Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
+        han = False
         kurikaito()
     End Sub
 
@@ -181,10 +182,10 @@ Public Class Form31
                 ba2 = r.Next(1, 10) : Else : ba2 = r.Next(1, 10) * -1
             End If
             ' A zero determinant would leave no unique solution. Because |fa1| = 1 and ba2 moves
-            ' by 2 or 3, the determinant becomes fa1 times that shift. Example: x+2y, x+2y gives
-            ' ba2 = 5.
+            ' by 2 or 3, the determinant becomes fa1 times that shift. ±1 and -3 move by 2, so ba2
+            ' never lands on 0. Example: x+2y, x+2y gives ba2 = 5.
             If fa1 * ba2 = ba1 * fa2 Then
-                If Math.Abs(ba2) = 1 Then
+                If Math.Abs(ba2) = 1 Or ba2 = -3 Then
                     ba2 = ba2 + 2 : Else : ba2 = ba2 + 3
                 End If
             End If
@@ -393,11 +394,12 @@ Public Class Form31
         Dim fo As Font = New Font("ＭＳ 明朝", 40, FontStyle.Bold) '" fa1 \x + ba1  \y"
         Dim ger As Font = New Font("Palatino Linotype", 40, FontStyle.Bold Or FontStyle.Italic) 'x , y
         If uekai = 3 Then
-            ' Both boxes must hold text before CDbl is called. Otherwise the button states are put
-            ' back and nothing is graded.
-            If TextBox5.Text = "" OrElse TextBox3.Text = "" Then
+            ' Both boxes must hold a number before CDbl is called. Otherwise the button states and
+            ' han are put back and nothing is graded.
+            If Not IsNumeric(TextBox5.Text) OrElse Not IsNumeric(TextBox3.Text) Then
                 Button1.Hide()
                 Button2.Show()
+                han = True
                 Return
             End If
             ' Compared as numbers, so "2.0" counts as 2. The x half is 370 to 556 and the y half
@@ -615,7 +617,8 @@ Public Class Form31
     End Sub
 
     Private Sub Button1_KeyDown(sender As Object, e As KeyEventArgs) Handles Button1.KeyDown
-        If e.KeyCode = Keys.Enter Then
+        If e.KeyCode = Keys.Enter AndAlso han Then
+            han = False
             kurikaito()
         End If
     End Sub

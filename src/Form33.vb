@@ -335,7 +335,7 @@ Public Class Form33
                 ans1 = c + b
                 ans2 = da2 + da1
             Case 3
-                ans1 = b - c
+                ans1 = c - b
                 ans2 = da2 - da1
             Case 4
                 ans1 = c + b

@@ -113,6 +113,7 @@ Public Class Form41
     End Sub
 
     Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
+        han = False
         kurikaito()
     End Sub
 
@@ -598,12 +599,13 @@ Public Class Form41
         Dim fnmoji As New Font("Times New Roman", 40, FontStyle.Bold Or FontStyle.Italic)
 
         Dim seikaia, seikaib As Boolean
-        ' An empty box leaves the problem ungraded: the buttons are swapped back, and nothing is
-        ' scored or recorded.
+        ' An empty box, or an integer box holding no number, leaves the problem ungraded: the
+        ' buttons and han are swapped back, and nothing is scored or recorded.
         If uekai = 2 Then
             If TextBox6.Text = "" Or TextBox7.Text = "" Then
                 Button1.Hide()
                 Button2.Show()
+                han = True
                 Exit Sub
             End If
             ' Only the exact reduced form counts. The typed numerator times the chosen sign must
@@ -626,9 +628,10 @@ Public Class Form41
             End If
         End If
         If uekai = 3 Then
-            If TextBox5.Text = "" Then
+            If Not IsNumeric(TextBox5.Text) Then
                 Button1.Hide()
                 Button2.Show()
+                han = True
                 Exit Sub
             End If
             ' An integer answer counts only when the expected denominator kota3 is 1. Zero is
@@ -659,6 +662,7 @@ Public Class Form41
             If TextBox8.Text = "" Or TextBox9.Text = "" Then
                 Button1.Hide()
                 Button2.Show()
+                han = True
                 Exit Sub
             End If
             ' Same rule as for x, checked against kota2 and kota4 with the sign multiplier
@@ -677,9 +681,10 @@ Public Class Form41
             End If
         End If
         If uekaib = 3 Then
-            If TextBox3.Text = "" Then
+            If Not IsNumeric(TextBox3.Text) Then
                 Button1.Hide()
                 Button2.Show()
+                han = True
                 Exit Sub
             End If
             ' Same rule as for x: an integer needs kota4 = 1, and 0 is accepted whenever kota2 is
@@ -850,7 +855,7 @@ Public Class Form41
     Private Sub TextBox3_KeyDown(sender As Object, e As KeyEventArgs) Handles TextBox3.KeyDown
 
         If e.KeyCode = Keys.Enter Then
-            ' han stays True only until the first Enter grades the problem. A second Enter moves
+            ' han stays True only until the problem is graded. A second Enter moves
             ' focus to Button1 instead of grading again.
             If Not han Then
                 Button1.Focus()
@@ -1362,7 +1367,8 @@ Public Class Form41
     End Sub
 
     Private Sub Button1_KeyDown(sender As Object, e As KeyEventArgs) Handles Button1.KeyDown
-        If e.KeyCode = Keys.Enter Then
+        If e.KeyCode = Keys.Enter AndAlso han Then
+            han = False
             kurikaito()
         End If
 

@@ -39,6 +39,7 @@ Public Class Form43
         Dim mff As New Bitmap(Form41.PictureBox1.Image)
         g13.InterpolationMode = InterpolationMode.HighQualityBicubic
         g13.DrawImage(mff, 0, 0, 350, 120)
+        mff.Dispose()
         PictureBox2.Image = img13
     End Sub
     ''' <summary>

@@ -104,6 +104,7 @@ Public Class Form51
     End Sub
 
     Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
+        han = False
         kurikaito()
     End Sub
 
@@ -218,9 +219,11 @@ Public Class Form51
                 kotax1 = kotax1 + 1
             End If
             ' Equal kotax1 and kotax2 would produce the same equation twice, which has no single
-            ' solution. This comes after the nudge above, which can make them equal.
+            ' solution. This comes after the nudge above, which can make them equal. Where the +1
+            ' reaches kota2, which would make fa1 zero, kotax1 goes one further.
             If kotax1 = kotax2 Then
                 kotax1 = kotax1 + 1
+                If kota2 - kotax1 = 0 Then kotax1 = kotax1 + 1
             End If
 
             '計算処理
@@ -494,10 +497,12 @@ sinki2:
         Dim myFont2 As New Font("Times New Roman", 40, FontStyle.Bold Or FontStyle.Italic)
 
         If uekai = 3 Then
-            ' With either box empty, nothing is marked or counted, and the check button stays up.
-            If TextBox5.Text = "" OrElse TextBox3.Text = "" Then
+            ' With either box empty or no number, nothing is marked or counted, and the check
+            ' button and Enter stay up.
+            If Not IsNumeric(TextBox5.Text) OrElse Not IsNumeric(TextBox3.Text) Then
                 Button1.Hide()
                 Button2.Show()
+                han = True
                 Return
             End If
             ' Comparing the text with an Integer converts the text to a number.
@@ -562,7 +567,7 @@ sinki2:
     Private Sub TextBox3_KeyDown(sender As Object, e As KeyEventArgs) Handles TextBox3.KeyDown
 
         If e.KeyCode = Keys.Enter Then
-            ' han is True only between showing a problem and its first check. A second Enter moves
+            ' han is True only between showing a problem and its check. A second Enter moves
             ' focus to the next-problem button and does not mark the answer again.
             If han = False Then
                 Button1.Focus()
@@ -810,8 +815,10 @@ sinki2:
     End Sub
 
     Private Sub Button1_KeyDown(sender As Object, e As KeyEventArgs) Handles Button1.KeyDown
-        ' Enter on the next-problem button runs the same check as the check button.
-        If e.KeyCode = Keys.Enter Then
+        ' Enter on the next-problem button runs the same check as the check button, while the
+        ' problem is still unchecked.
+        If e.KeyCode = Keys.Enter AndAlso han Then
+            han = False
             kurikaito()
         End If
 

@@ -144,7 +144,7 @@ Public Class Form56
         ' A zero divisor gives infinity or NaN, and converting that to Integer throws
         ' OverflowException. Otherwise the quotient is rounded to the nearest integer, with halves
         ' going to even.
-        Dim db1 As Integer = da1 / b1
+        Dim db1 As Integer = da1 / Form51.ba1
         Dim db2 As Integer = da2 / b2
         ggb.DrawString("y", fntmoji, Brushes.Black, 0, 15)
         ggb.DrawString("=", fnt, Brushes.Black, 35, 22)
@@ -260,6 +260,7 @@ Public Class Form56
         ' The three points are collinear, so DrawCurve draws one straight segment across the whole
         ' grid.
         g3.DrawCurve(pe, p, 0.5F)
+        pe.Dispose()
         PictureBox3.Image = zahyou
     End Sub
     Sub graphwrite2(a1 As Single, b1 As Single)
@@ -277,6 +278,7 @@ Public Class Form56
         Dim p As Point() = New Point() {p1, p2, p3}
         Dim pe As New Pen(Color.Red, 2)
         g3.DrawCurve(pe, p, 0.5F)
+        pe.Dispose()
         PictureBox3.Image = zahyou
     End Sub
 End Class

@@ -4,7 +4,7 @@
 ''' drawn on the grid in PictureBox3.
 ''' </summary>
 Public Class Form57
-    Public Declare Function timeGetTime Lib "winmm.dll" () As Long
+    Public Declare Function timeGetTime Lib "winmm.dll" () As UInteger
     Public canvas As New Bitmap(700, 600)
     Public gg As Graphics = Graphics.FromImage(canvas)
     Public canvas2 As New Bitmap(700, 600)
@@ -737,10 +737,10 @@ Public Class Form57
         Else
             d = rnd.Next(1, 10) * -1
         End If
-        ' c is 1..9 and can reach 10 after the bump. This is why the divisor search below runs to
-        ' 11.
+        ' c is bumped when d/c equals a/b, which would make both lines one. c is 1..9 and can
+        ' reach 10 after the bump. This is why the divisor search below runs to 11.
         c = rnd.Next(1, 10)
-        If b = c Then
+        If a * c = b * d Then
             If c = -1 Then
                 c = 2
             Else
@@ -898,7 +898,7 @@ Public Class Form57
         If d >= 0 Then
             e2 = "+" + d.ToString
             If d = 0 Then
-                e2 = ""
+                e2 = "0"
             End If
         Else
             e2 = d.ToString

@@ -85,4 +85,47 @@ Public Class GraphTests
                    Next
                End Sub)
     End Sub
+
+    ''' <summary>Deals the given numbers to Next(min, max), then min.</summary>
+    Private Class Dealt
+        Inherits Random
+        Private ReadOnly values As Queue(Of Integer)
+        Sub New(ParamArray dealt As Integer())
+            values = New Queue(Of Integer)(dealt)
+        End Sub
+        Public Overrides Function [Next](minValue As Integer, maxValue As Integer) As Integer
+            Return If(values.Count > 0, values.Dequeue(), minValue)
+        End Function
+    End Class
+
+    <Fact>
+    Sub Form57KeepsTwoLinesAndEveryRightSide()
+        Ui.Run(Sub()
+                   Dim f = Forms().Form57
+                   f.Show()
+                   Dim rnd = GetType(Form57).GetField("rnd", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
+                   ' Button4: y=1/2x+3 and y=2/4x+3, one line unless the second slope is moved.
+                   rnd.SetValue(f, New Dealt(0, 1, 2, 0, 3, 0, 2, 4))
+                   Click(f, "Button4")
+                   Dim img = CType(f.PictureBox3.Image, Bitmap)
+                   Dim blue = 0
+                   For x = 0 To img.Width - 1
+                       For y = 0 To img.Height - 1
+                           Dim p = img.GetPixel(x, y)
+                           If p.B > 200 AndAlso p.R < 100 Then blue += 1
+                       Next
+                   Next
+                   Assert.True(blue > 100, "the first line is hidden under the second")
+                   ' Button5: y=x+2 and y=0, whose right side is the 0.
+                   rnd.SetValue(f, New Dealt(0, 1, 1, 0, 2, 0, 0))
+                   Click(f, "Button5")
+                   Dim dark = 0
+                   For x = 60 To 110
+                       For y = 65 To 115
+                           If f.canvas.GetPixel(x, y).R < 128 Then dark += 1
+                       Next
+                   Next
+                   Assert.True(dark > 20, "y= has no right side")
+               End Sub)
+    End Sub
 End Class

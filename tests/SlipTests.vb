@@ -1,5 +1,6 @@
 ''' <summary>
 ''' A wrong answer opens the drill's own 解き方 window; one empty box leaves the problem ungraded;
+''' an answer that is no number is not graded; a checked problem is not checked again by Enter;
 ''' no drawn pair of equations is one line; 答え合わせ waits for 問題表示.
 ''' </summary>
 Public Class SlipTests
@@ -35,6 +36,48 @@ Public Class SlipTests
                    Assert.Equal(1, d.monsu)
                    Assert.True(d.Button2.Visible)
                    Assert.False(d.Button1.Visible)
+               End Sub)
+    End Sub
+
+    <Theory>
+    <InlineData("Form11", "-", "1")>
+    <InlineData("Form21", ".", "1")>
+    <InlineData("Form31", "1", "-")>
+    <InlineData("Form41", "-", "1")>
+    <InlineData("Form41", "1", ".")>
+    <InlineData("Form51", "--", "1")>
+    Sub AnAnswerThatIsNoNumberLeavesTheProblemUngraded(drillName As String, x As String, y As String)
+        Ui.Run(Sub()
+                   Dim d As Form = CallByName(Forms(), drillName, CallType.Get)
+                   d.Show()
+                   Click(d, "Button1")
+                   Type(d, "TextBox5", x)
+                   Type(d, "TextBox3", y)
+                   Click(d, "Button2")
+                   Assert.Equal("0", Ctl(d, "Label13").Text)
+                   Assert.Equal(1, CObj(d).monsu)
+                   Assert.True(Ctl(d, "Button2").Visible)
+               End Sub)
+    End Sub
+
+    <Theory>
+    <InlineData("Form21")>
+    <InlineData("Form31")>
+    <InlineData("Form11")>
+    <InlineData("Form41")>
+    <InlineData("Form51")>
+    Sub EnterAfter答え合わせDoesNotCheckTheProblemAgain(drillName As String)
+        Ui.Run(Sub()
+                   Dim d As Form = CallByName(Forms(), drillName, CallType.Get)
+                   d.Show()
+                   Click(d, "Button1")
+                   Type(d, "TextBox5", CObj(d).kota1 + 1)
+                   Type(d, "TextBox3", CObj(d).kota2)
+                   Click(d, "Button2")
+                   Press(d, "TextBox3", Keys.Enter)
+                   Press(d, "Button1", Keys.Enter)
+                   Assert.Equal("1", Ctl(d, "Label13").Text)
+                   Assert.Equal(2, CObj(d).monsu)
                End Sub)
     End Sub
 
