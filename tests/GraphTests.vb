@@ -107,15 +107,9 @@ Public Class GraphTests
                    ' Button4: y=1/2x+3 and y=2/4x+3, one line unless the second slope is moved.
                    rnd.SetValue(f, New Dealt(0, 1, 2, 0, 3, 0, 2, 4))
                    Click(f, "Button4")
-                   Dim img = CType(f.PictureBox3.Image, Bitmap)
-                   Dim blue = 0
-                   For x = 0 To img.Width - 1
-                       For y = 0 To img.Height - 1
-                           Dim p = img.GetPixel(x, y)
-                           If p.B > 200 AndAlso p.R < 100 Then blue += 1
-                       Next
-                   Next
-                   Assert.True(blue > 100, "the first line is hidden under the second")
+                   ' (4, 5) lies on the first line: 20 px a unit from the origin at (210, 210).
+                   Assert.True(HasColorNear(CType(f.PictureBox3.Image, Bitmap), 290, 110, Color.Blue),
+                               "the first line is hidden under the second")
                    ' Button5: y=x+2 and y=0, whose right side is the 0.
                    rnd.SetValue(f, New Dealt(0, 1, 1, 0, 2, 0, 0))
                    Click(f, "Button5")
