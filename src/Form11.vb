@@ -74,12 +74,6 @@ Public Class Form11
     End Sub
 
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
-        ' Three columns of eight is 24 slots. Past that, Form14 is shown instead of a new problem.
-        If monsu > 24 Then
-            Form14.Show()
-            Form14.BringToFront()
-            Exit Sub
-        End If
         ' If the solution was opened without checking an answer, reportmondai never ran, so monsu
         ' is advanced here to give the next problem a fresh slot.
         If kaitohan = False And kaisetu = True Then
@@ -87,6 +81,12 @@ Public Class Form11
         End If
         kaitohan = False
         kaisetu = False
+        ' Three columns of eight is 24 slots. Past that, Form14 is shown instead of a new problem.
+        If monsu > 24 Then
+            Form14.Show()
+            Form14.BringToFront()
+            Exit Sub
+        End If
         han = True
         Button2.Show()
         ' Counted when the problem is shown, before any answer.

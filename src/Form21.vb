@@ -92,20 +92,20 @@ Public Class Form21
 
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
 
+        ' If the explanation was opened without answering, monsu has not been advanced by
+        ' reportmondai. Advancing it here keeps the next problem from overwriting that record
+        ' cell.
+        If kaitohan = False And kaisetu = True Then
+            monsu = monsu + 1
+        End If
+        kaitohan = False
+        kaisetu = False
         ' The record sheet holds 3 columns of 8 cells. Past 24 problems, Form24 is shown instead
         ' of a new problem.
         If monsu > 24 Then
             Form24.Show()
             Form24.BringToFront()
         Else
-            ' If the explanation was opened without answering, monsu has not been advanced by
-            ' reportmondai. Advancing it here keeps the next problem from overwriting that record
-            ' cell.
-            If kaitohan = False And kaisetu = True Then
-                monsu = monsu + 1
-            End If
-            kaitohan = False
-            kaisetu = False
             han = True
             Button2.Show()
             Label6.Text = (Integer.Parse(Label6.Text) + 1).ToString()
@@ -170,10 +170,10 @@ Public Class Form21
 
             ' With both y coefficients ±1, this equality means the two left sides are
             ' proportional, which would give no single solution. Shifting fa2 by 2 or 3 breaks
-            ' that. Example: fa1=2, ba1=1, fa2=-2, ba2=-1 gives -2=-2, so fa2 becomes 1. The
-            ' shifted value can leave 1..9 (9 becomes 12).
+            ' that. Example: fa1=2, ba1=1, fa2=-2, ba2=-1 gives -2=-2, so fa2 becomes 1. ±1 and -3
+            ' move by 2, so fa2 never lands on 0. The shifted value can leave 1..9 (9 becomes 12).
             If fa1 * ba2 = ba1 * fa2 Then
-                If Math.Abs(fa2) = 1 Then
+                If Math.Abs(fa2) = 1 Or fa2 = -3 Then
                     fa2 = fa2 + 2
                 Else
                     fa2 = fa2 + 3
@@ -269,6 +269,9 @@ Public Class Form21
             gc.DrawString("=" + da2.ToString(), fm, Brushes.Black, 147 + g1w, 127)
 
             PictureBox1.Image = canvasdl
+            gc.Dispose()
+            dp.Dispose()
+            canvas.Dispose()
             ' The hidden text boxes keep the expected answers for inspection. Scoring compares
             ' against kota1/kota2 directly.
             TextBox1.Text = kota1.ToString()

@@ -115,17 +115,17 @@ Public Class Form31
 
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
 
+        If kaitohan = False And kaisetu Then
+            monsu = monsu + 1
+        End If
+        kaitohan = False
+        kaisetu = False
         ' The log holds 24 thumbnails, 3 columns of 8. Past that, Form34 is shown instead of a new
         ' problem.
         If monsu > 24 Then
             Form34.Show()
             Form34.BringToFront()
         Else
-            If kaitohan = False And kaisetu Then
-                monsu = monsu + 1
-            End If
-            kaitohan = False
-            kaisetu = False
             ' Lets Enter grade this problem once. The key handlers clear it after grading.
             han = True
             Button2.Show()
@@ -252,6 +252,9 @@ Public Class Form31
             g.DrawString("=" & da2.ToString, fo, Brushes.Black, 147 + y2len, 127)
 
             PictureBox1.Image = bmp
+            g.Dispose()
+            pen1.Dispose()
+            baseimage.Dispose()
             TextBox1.Text = kota1.ToString
             TextBox2.Text = kota2.ToString
             TextBox4.Text = fa1

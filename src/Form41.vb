@@ -119,20 +119,19 @@ Public Class Form41
 
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
 
+        ' A problem whose explanation was opened without grading never reaches reportmondai.
+        ' Its record slot is skipped here instead.
+        If Not kaitohan And kaisetu Then
+            monsu = monsu + 1
+        End If
+        kaitohan = False
+        kaisetu = False
         ' Beyond 24 problems, Form44 is shown instead of a new problem. 24 slots fill three
         ' columns of eight in monde's layout.
         If monsu > 12 * 2 Then
             Form44.Show()
             Form44.BringToFront()
         Else
-
-            ' A problem whose explanation was opened without grading never reaches reportmondai.
-            ' Its record slot is skipped here instead.
-            If Not kaitohan And kaisetu Then
-                monsu = monsu + 1
-            End If
-            kaitohan = False
-            kaisetu = False
             han = True
             Button2.Show()
             ' Label6 counts problems shown, not problems graded, so a problem left ungraded still

@@ -110,22 +110,21 @@ Public Class Form51
 
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
 
+        ' monsu advances once per problem. reportmondai advances it when an answer is checked.
+        ' Here it advances when the solution was shown but no answer was checked, so the slot
+        ' is not reused.
+        If kaitohan = False And kaisetu = True Then
+            monsu = monsu + 1
+        End If
+
+        kaitohan = False
+        kaisetu = False
         ' 24 is three columns of 8 slots on the record sheet. Past that point no new problem is
         ' drawn.
         If monsu > 24 Then
             Form54.Show()
             Form54.BringToFront()
         Else
-            ' monsu advances once per problem. reportmondai advances it when an answer is checked.
-            ' Here it advances when the solution was shown but no answer was checked, so the slot
-            ' is not reused.
-            If kaitohan = False And kaisetu = True Then
-                monsu = monsu + 1
-            End If
-
-            kaitohan = False
-            kaisetu = False
-
             ' This allows exactly one keyboard check for the new problem.
             han = True
             Button2.Show()

@@ -32,6 +32,7 @@ Public Class Form56
         Dim img1 As Bitmap = New Bitmap(Form51.PictureBox1.Image)
         g13.InterpolationMode = Drawing2D.InterpolationMode.HighQualityBicubic
         g13.DrawImage(img1, 0, 0, 350, 120)
+        img1.Dispose()
         PictureBox2.Image = img13
         henkei()
     End Sub
