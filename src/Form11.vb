@@ -704,7 +704,7 @@ Public Class Form11
     End Sub
 
 
-    Private Sub Form1_Closed(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Closed
+    Private Sub Form11_Closed(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Closed
         Form12.Close()
         Form13.Close()
         Form14.Close()

@@ -438,13 +438,13 @@ Public Class Form43
     ''' character 30, plus 7 overall. For example, "2×(3)" gives 2*30 + 31 + 2*18 + 7 = 134.
     ''' </summary>
     Function dotsu(ByVal sss As String) As Integer
-        Dim waru, kake, tasi, marua, maruc, marua2, marua1 As Integer
+        Dim kake, waru, tasi, marua, maruc, marua2, marua1 As Integer
         Dim moji As Integer
 
-        waru = countchar(sss, "×")
-        kake = countchar(sss, "÷")
+        kake = countchar(sss, "×")
+        waru = countchar(sss, "÷")
         tasi = countchar(sss, "＋")
-        marua = waru + kake + tasi
+        marua = kake + waru + tasi
         marua1 = countchar(sss, "-")
         marua2 = countchar(sss, "(")
         maruc = countchar(sss, ")")

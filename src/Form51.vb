@@ -65,7 +65,7 @@ Public Class Form51
 
     End Sub
 
-    Private Sub Form1_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub Form51_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         kirokuhyouji = True
         Button3.Text = "記録非表示"
         monsu = 1
@@ -790,7 +790,7 @@ sinki2:
     ''' Closing this form also closes the other forms' default instances, so none of them stays open
     ''' on its own.
     ''' </summary>
-    Private Sub Form1_Closed(sender As Object, e As EventArgs) Handles Me.Closed
+    Private Sub Form51_Closed(sender As Object, e As EventArgs) Handles Me.Closed
         Form52.Close()
         Form53.Close()
         Form14.Close()

@@ -24,9 +24,9 @@ Public Class Form56
     Dim zahyou As New Bitmap(580, 580)
     Dim g3 As Graphics = Graphics.FromImage(zahyou)
     Dim slope1 As Single
-    Dim interceput1 As Single
+    Dim intercept1 As Single
     Dim slope2 As Single
-    Dim interceput2 As Single
+    Dim intercept2 As Single
     Private Sub Form56_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ' Form51.PictureBox1 must already hold an image, because it is copied here.
         Dim img1 As Bitmap = New Bitmap(Form51.PictureBox1.Image)
@@ -109,7 +109,7 @@ Public Class Form56
     ''' single line.
     ''' </summary>
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
-        graphwrite(slope1, interceput1)
+        graphwrite(slope1, intercept1)
         PictureBox3.Image = zahyou
     End Sub
     Sub henkei()
@@ -150,39 +150,39 @@ Public Class Form56
         ggb.DrawString("y", fntmoji, Brushes.Black, 0, 15)
         ggb.DrawString("=", fnt, Brushes.Black, 35, 22)
         x = bun(70, 0, a1, b1, 1, "x")
-        Dim pls25 As String
-        If db1 > 0 Then pls25 = "+" + db1.ToString Else pls25 = db1.ToString
-        If db1 = 0 Then pls25 = ""
-        ggb.DrawString(pls25, fnt, Brushes.Black, 70 + x, 22)
+        Dim pls1 As String
+        If db1 > 0 Then pls1 = "+" + db1.ToString Else pls1 = db1.ToString
+        If db1 = 0 Then pls1 = ""
+        ggb.DrawString(pls1, fnt, Brushes.Black, 70 + x, 22)
         ' Scales the 700x400 staging bitmap down to 400x250. The second equation is drawn 60 px
         ' lower.
         gg.DrawImage(bunvas, 20, 0, 400, 250)
         ggb.FillRectangle(Brushes.White, 0, 0, 1000, 160)
-        Dim gcd12 = 1
+        Dim gcd2 = 1
         For i = 1 To 10
             If Math.Abs(a2) Mod i = 0 And Math.Abs(b2) Mod i = 0 Then
-                gcd12 = i
+                gcd2 = i
             End If
         Next
-        a2 = (a2 * -1) / gcd12
-        b2 = (b2) / gcd12
+        a2 = (a2 * -1) / gcd2
+        b2 = (b2) / gcd2
 
         ggb.DrawString("y", fntmoji, Brushes.Black, 0, 15)
         ggb.DrawString("=", fnt, Brushes.Black, 35, 22)
         x = bun(70, 0, a2, b2, 1, "x")
-        Dim pls22 As String
-        If db2 > 0 Then pls22 = "+" + db2.ToString Else pls22 = db2.ToString
-        If db2 = 0 Then pls22 = ""
-        ggb.DrawString(pls22, fnt, Brushes.Black, 70 + x, 22)
+        Dim pls2 As String
+        If db2 > 0 Then pls2 = "+" + db2.ToString Else pls2 = db2.ToString
+        If db2 = 0 Then pls2 = ""
+        ggb.DrawString(pls2, fnt, Brushes.Black, 70 + x, 22)
         gg.DrawImage(bunvas, 20, 60, 400, 250)
 
         memori()
         slope1 = a1 / b1
-        interceput1 = db1
-        graphwrite(slope1, interceput1)
+        intercept1 = db1
+        graphwrite(slope1, intercept1)
         slope2 = a2 / b2
-        interceput2 = db2
-        graphwrite2(slope2, interceput2)
+        intercept2 = db2
+        graphwrite2(slope2, intercept2)
         PictureBox3.Image = zahyou
     End Sub
 
@@ -227,7 +227,7 @@ Public Class Form56
     End Sub
 
     Private Sub Button3_Click(sender As Object, e As EventArgs) Handles Button3.Click
-        graphwrite2(slope2, interceput2)
+        graphwrite2(slope2, intercept2)
         PictureBox3.Image = zahyou
     End Sub
 

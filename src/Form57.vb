@@ -39,7 +39,7 @@ Public Class Form57
     ''' Graph inputs in grid units. Each handler sets the ones it uses just before calling
     ''' graphwrite and graphwrite2.
     ''' </summary>
-    Dim slope1, interceput1, slope2, interceput2 As Single
+    Dim slope1, intercept1, slope2, intercept2 As Single
 
     ''' <summary>
     ''' Parallel case. Both lines share the slope a/b but have different intercepts, so the system
@@ -181,13 +181,13 @@ Public Class Form57
         PictureBox1.Image = canvas
         ' Single division. For 2/3 this gives about 0.667, which is used only for drawing.
         slope1 = a / b
-        interceput1 = c
-        interceput2 = d
+        intercept1 = c
+        intercept2 = d
 
         'グラフ書く
         memori()
-        graphwrite(slope1, interceput1)
-        graphwrite2(slope1, interceput2)
+        graphwrite(slope1, intercept1)
+        graphwrite2(slope1, intercept2)
         PictureBox3.Image = zahyou
 
         Wait(100)
@@ -358,13 +358,13 @@ Public Class Form57
         PictureBox1.Image = canvas
         slope1 = a / b
         slope2 = d / c
-        interceput1 = ee
-        interceput2 = f
+        intercept1 = ee
+        intercept2 = f
 
         'グラフ書く
         memori()
-        graphwrite(slope1, interceput1)
-        graphwrite2(slope2, interceput2)
+        graphwrite(slope1, intercept1)
+        graphwrite2(slope2, intercept2)
         PictureBox3.Image = zahyou
 
         Wait(100)
@@ -664,15 +664,15 @@ Public Class Form57
 
         PictureBox1.Image = canvas
         slope1 = a / b
-        interceput1 = d
-        interceput2 = d
+        intercept1 = d
+        intercept2 = d
         'グラフ書く
         memori()
-        graphwrite(slope1, interceput1)
+        graphwrite(slope1, intercept1)
         ' The red line is drawn with the same points as the blue one and covers it. The pause lets
         ' messages run between the two draws.
         Wait(800)
-        graphwrite2(slope1, interceput2)
+        graphwrite2(slope1, intercept2)
         PictureBox3.Image = zahyou
 
         Wait(100)
@@ -820,13 +820,13 @@ Public Class Form57
         PictureBox1.Image = canvas
         slope1 = a / b
         slope2 = d / c
-        interceput1 = f
-        interceput2 = f
+        intercept1 = f
+        intercept2 = f
 
         'グラフ書く
         memori()
-        graphwrite(slope1, interceput1)
-        graphwrite2(slope2, interceput2)
+        graphwrite(slope1, intercept1)
+        graphwrite2(slope2, intercept2)
         PictureBox3.Image = zahyou
 
         Wait(100)
@@ -951,9 +951,9 @@ Public Class Form57
 
         PictureBox1.Image = canvas
         slope1 = a / b
-        interceput1 = c
+        intercept1 = c
         memori()
-        graphwrite(slope1, interceput1)
+        graphwrite(slope1, intercept1)
         ' The line y = d is drawn in red across the grid, so it crosses the blue line at the
         ' solution.
         graphwrite3(d)
