@@ -114,7 +114,7 @@ Public Class Form11
         Dim z As String = "{"
         ' The brace is drawn on an 800x100 strip and then stretched to 370x370, so it spans both
         ' equation rows.
-        g.DrawString(z, fo2, Brushes.Black, -0, -8)
+        g.DrawString(z, fo2, Brushes.Black, 0, -8)
         g.Dispose()
 
         PictureBox1.Image = bitmap1

@@ -282,16 +282,14 @@ Public Class Form13
     ''' </summary>
     Function countchar(ByVal ss As String, ByVal ssc As String) As Integer
         Dim j As String
-        Dim i As Integer
         j = ss.Replace(ssc, "")
-        i = ss.Length - j.Length
-        countchar = i
+        countchar = ss.Length - j.Length
 
     End Function
     Function dotsu(ByVal sss As String) As Integer
         Dim ks, wk, tk As Integer
-        Dim dcs, swk, stk As Integer
-        Dim ks2, kek2, wah, bunsu As Integer
+        Dim dcs, swk As Integer
+        Dim ks2, kek2, wah As Integer
         ks = countchar(sss, "×")
         wk = countchar(sss, "÷")
         tk = countchar(sss, "＋")
@@ -301,10 +299,8 @@ Public Class Form13
         kek2 = countchar(sss, "(")
         wah = countchar(sss, ")")
         swk = ks2 + kek2 + wah
-        stk = countchar(sss, " ")
-        Dim swk2 As Integer = stk
-        bunsu = countchar(sss, "　")
-        Dim stk2 As Integer = bunsu
+        Dim swk2 As Integer = countchar(sss, " ")
+        Dim stk2 As Integer = countchar(sss, "　")
         '文字の数を数える
         Dim mss As Integer
         mss = sss.Length - dcs - swk - swk2 - stk2

@@ -480,7 +480,7 @@ Public Class Form21
         ' Accuracy is correct*100/problems shown, using floating division. Example: 2 of 3 gives
         ' 66.666…. Label6 is incremented when a problem is displayed, so it is at least 1 here
         ' after Button1.
-        Label10.Text = (((Integer.Parse(Label8.Text) * 100) / Integer.Parse(Label6.Text))).ToString()
+        Label10.Text = ((Integer.Parse(Label8.Text) * 100) / Integer.Parse(Label6.Text)).ToString()
         If uekai = 3 Then
             g.DrawString("x=", f2, Brushes.Black, 400, 115)
             g.DrawString(TextBox5.Text, fy, Brushes.Black, 470, 127)

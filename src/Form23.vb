@@ -284,18 +284,15 @@ Public Class Form23
         ' Only the full-width "＋" is counted here. A half-width "+" falls into the 30-pixel class.
         k3 = countchar(sss, "＋")
         Dim kaken As Integer = k1 + k2 + k3
-        Dim k5, k6, k7, k8 As Integer
+        Dim k5, k6, k7 As Integer
 
         k4 = countchar(sss, "-")
 
         k6 = countchar(sss, "(")
         k7 = countchar(sss, ")")
-        ' keae must be summed here, before k7 is reused for the space count.
         Dim keae As Integer = k4 + k6 + k7
-        k7 = countchar(sss, " ")
-        Dim k7a As Integer = k7
-        k8 = countchar(sss, "　")
-        Dim k8a As Integer = k8
+        Dim k7a As Integer = countchar(sss, " ")
+        Dim k8a As Integer = countchar(sss, "　")
         Dim zenkaku As Integer = sss.Length - kaken - keae - k7a - k8a
 
         dotsu = zenkaku * 30 + kaken * 31 + keae * 18 + k7a * 15 + k8a * 40 + 7

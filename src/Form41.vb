@@ -767,7 +767,7 @@ Public Class Form41
                 gg.DrawString(TextBox7.Text, fnt, Brushes.Black, 420 + 92 + 50, 90)
                 gg.DrawString(TextBox6.Text, fnt, Brushes.Black, 420 + 92 + 50 + 27 * (f1 - f2) / 2, 137)
             Else
-                gg.DrawString(TextBox7.Text, fnt, Brushes.Black, 420 + 92 + +50 + 27 * (f2 - f1) / 2, 90)
+                gg.DrawString(TextBox7.Text, fnt, Brushes.Black, 420 + 92 + 50 + 27 * (f2 - f1) / 2, 90)
                 gg.DrawString(TextBox6.Text, fnt, Brushes.Black, 420 + 92 + 50, 137)
 
             End If
@@ -785,7 +785,7 @@ Public Class Form41
                 gg.DrawString(TextBox7.Text, fnt, Brushes.Black, 420 + 92 + 50, 90)
                 gg.DrawString(TextBox6.Text, fnt, Brushes.Black, 420 + 92 + 50 + 27 * (f1 - f2) / 2, 137)
             Else
-                gg.DrawString(TextBox7.Text, fnt, Brushes.Black, 420 + 92 + +50 + 27 * (f2 - f1) / 2, 90)
+                gg.DrawString(TextBox7.Text, fnt, Brushes.Black, 420 + 92 + 50 + 27 * (f2 - f1) / 2, 90)
                 gg.DrawString(TextBox6.Text, fnt, Brushes.Black, 420 + 92 + 50, 137)
 
             End If

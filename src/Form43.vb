@@ -427,10 +427,8 @@ Public Class Form43
     ''' </summary>
     Function countchar(ByVal ss As String, ByVal ssc As String) As Integer
         Dim s As String
-        Dim sc As Integer
         s = ss.Replace(ssc, "")
-        sc = ss.Length - s.Length
-        Return sc
+        Return ss.Length - s.Length
     End Function
     ''' <summary>
     ''' Estimates the pixel width of sss in the 40-point font. ×, ÷ and full-width ＋ take 31, ASCII
@@ -450,10 +448,8 @@ Public Class Form43
         maruc = countchar(sss, ")")
         maruc = marua1 + marua2 + maruc
 
-        Dim mb = countchar(sss, " ")
-        Dim mc = mb
-        Dim md = countchar(sss, "　")
-        Dim me1 = md
+        Dim mc = countchar(sss, " ")
+        Dim me1 = countchar(sss, "　")
         moji = sss.Length - marua - maruc - mc - me1
         dotsu = moji * 30 + marua * 31 + maruc * 18 + mc * 15 + me1 * 40 + 7
     End Function

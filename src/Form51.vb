@@ -269,24 +269,18 @@ Public Class Form51
             ' A coefficient of 1 is shown as bare x, and -1 as -x.
             If fa1 = 1 Then
                 f1 = ""
-                GoTo sinki1
             End If
             If fa1 = -1 Then
                 f1 = "-"
-                GoTo sinki1
             End If
-sinki1:
 
             f2 = fa2.ToString()
             If fa2 = 1 Then
                 f2 = ""
-                GoTo sinki2
             End If
             If fa2 = -1 Then
                 f2 = "-"
-                GoTo sinki2
             End If
-sinki2:
 
             ' Negative values already carry "-" from ToString, so only positive ones get "+". For
             ' ±1 only the sign is shown before y.

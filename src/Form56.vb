@@ -242,8 +242,8 @@ Public Class Form56
         PictureBox3.Image = zahyou
     End Sub
     Sub graphwrite(a1 As Single, b1 As Single)
-        Dim left As Object = 290
-        Dim middle As Object = 290
+        Dim left As Integer = 290
+        Dim middle As Integer = 290
         Dim gposxl As Integer = -300 + left
         ' The grid is 20 px per unit with the origin at pixel 290, so the line is sampled at x =
         ' -15, 0 and 15 units. For example, slope 2 and intercept 1 give a left y of 290 -
@@ -265,8 +265,8 @@ Public Class Form56
         PictureBox3.Image = zahyou
     End Sub
     Sub graphwrite2(a1 As Single, b1 As Single)
-        Dim left As Object = 290
-        Dim middle As Object = 290
+        Dim left As Integer = 290
+        Dim middle As Integer = 290
         Dim gposxl As Integer = -300 + left
         Dim gposyl As Integer = middle - (a1 * -15 + b1) * 20
         Dim gposxm As Integer = 0 + left

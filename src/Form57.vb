@@ -144,15 +144,15 @@ Public Class Form57
         End If
         ' Widths are estimated at 30 px per character. The fixed +30 and +60 make room for the "x"
         ' and "y" glyphs.
-        len2 = s.ToString.Length * 30
-        ggb.DrawString(s.ToString, fnt, Brushes.Black, 0, 22)
+        len2 = s.Length * 30
+        ggb.DrawString(s, fnt, Brushes.Black, 0, 22)
         ggb.DrawString("x", fntmoji, Brushes.Black, len2, 15)
         Dim s2 As String = "+" + b.ToString
         If b = 1 Then
             s2 = "+"
         End If
-        len3 = s2.ToString.Length * 30
-        ggb.DrawString(s2.ToString, fnt, Brushes.Black, len2 + 30, 22)
+        len3 = s2.Length * 30
+        ggb.DrawString(s2, fnt, Brushes.Black, len2 + 30, 22)
         ggb.DrawString("y", fntmoji, Brushes.Black, len2 + 30 + len3, 15)
         ggb.DrawString("=" + (c * b).ToString, fnt, Brushes.Black, len2 + 60 + len3, 22)
         gg2.DrawImage(bunvas, 20, 0, 400, 250)
@@ -165,15 +165,15 @@ Public Class Form57
         If a * -1 = -1 Then
             s = "-"
         End If
-        len2 = s.ToString.Length * 30
-        ggb.DrawString(s.ToString, fnt, Brushes.Black, 0, 22)
+        len2 = s.Length * 30
+        ggb.DrawString(s, fnt, Brushes.Black, 0, 22)
         ggb.DrawString("x", fntmoji, Brushes.Black, len2, 15)
         s2 = "+" + b.ToString
         If b = 1 Then
             s2 = "+"
         End If
-        len3 = s2.ToString.Length * 30
-        ggb.DrawString(s2.ToString, fnt, Brushes.Black, len2 + 30, 22)
+        len3 = s2.Length * 30
+        ggb.DrawString(s2, fnt, Brushes.Black, len2 + 30, 22)
         ggb.DrawString("y", fntmoji, Brushes.Black, len2 + 30 + len3, 15)
         ggb.DrawString("=" + (d * b).ToString, fnt, Brushes.Black, len2 + 60 + len3, 22)
         gg2.DrawImage(bunvas, 20, 60, 400, 250)
@@ -317,15 +317,15 @@ Public Class Form57
         If a * -1 = -1 Then
             s = "-"
         End If
-        len2 = s.ToString.Length * 30
-        ggb.DrawString(s.ToString, fnt, Brushes.Black, 0, 22)
+        len2 = s.Length * 30
+        ggb.DrawString(s, fnt, Brushes.Black, 0, 22)
         ggb.DrawString("x", fntmoji, Brushes.Black, len2, 15)
         Dim s2 As String = "+" + b.ToString
         If b = 1 Then
             s2 = "+"
         End If
-        len3 = s2.ToString.Length * 30
-        ggb.DrawString(s2.ToString, fnt, Brushes.Black, len2 + 30, 22)
+        len3 = s2.Length * 30
+        ggb.DrawString(s2, fnt, Brushes.Black, len2 + 30, 22)
         ggb.DrawString("y", fntmoji, Brushes.Black, len2 + 30 + len3, 15)
         ' The top line in standard form is -a x + b y = ee*b. The bottom line is -d x + c y = f*c.
         ggb.DrawString("=" + (ee * b).ToString, fnt, Brushes.Black, len2 + 60 + len3, 22)
@@ -339,8 +339,8 @@ Public Class Form57
         If d * -1 = -1 Then
             s = "-"
         End If
-        len2 = s.ToString.Length * 30
-        ggb.DrawString(s.ToString, fnt, Brushes.Black, 0, 22)
+        len2 = s.Length * 30
+        ggb.DrawString(s, fnt, Brushes.Black, 0, 22)
         ggb.DrawString("x", fntmoji, Brushes.Black, len2, 15)
         s2 = "+" + c.ToString
         If c = 1 Then
@@ -349,8 +349,8 @@ Public Class Form57
         If c = -1 Then
             s2 = "-"
         End If
-        len3 = s2.ToString.Length * 30
-        ggb.DrawString(s2.ToString, fnt, Brushes.Black, len2 + 30, 22)
+        len3 = s2.Length * 30
+        ggb.DrawString(s2, fnt, Brushes.Black, len2 + 30, 22)
         ggb.DrawString("y", fntmoji, Brushes.Black, len2 + 30 + len3, 15)
         ggb.DrawString("=" + (f * c).ToString, fnt, Brushes.Black, len2 + 60 + len3, 22)
         gg2.DrawImage(bunvas, 20, 60, 400, 250)
@@ -619,15 +619,15 @@ Public Class Form57
         If a * -1 = -1 Then
             s = "-"
         End If
-        len2 = s.ToString.Length * 30
-        ggb.DrawString(s.ToString, fnt, Brushes.Black, 0, 22)
+        len2 = s.Length * 30
+        ggb.DrawString(s, fnt, Brushes.Black, 0, 22)
         ggb.DrawString("x", fntmoji, Brushes.Black, len2, 15)
         Dim s2 As String = "+" + b.ToString
         If b = 1 Then
             s2 = "+"
         End If
-        len3 = s2.ToString.Length * 30
-        ggb.DrawString(s2.ToString, fnt, Brushes.Black, len2 + 30, 22)
+        len3 = s2.Length * 30
+        ggb.DrawString(s2, fnt, Brushes.Black, len2 + 30, 22)
         ggb.DrawString("y", fntmoji, Brushes.Black, len2 + 30 + len3, 15)
         ggb.DrawString("=" + (d * b).ToString, fnt, Brushes.Black, len2 + 60 + len3, 22)
         gg2.DrawImage(bunvas, 20, 0, 400, 250)
@@ -642,8 +642,8 @@ Public Class Form57
         If a * -1 * ee = -1 Then
             s = "-"
         End If
-        len2 = s.ToString.Length * 30
-        ggb.DrawString(s.ToString, fnt, Brushes.Black, 0, 22)
+        len2 = s.Length * 30
+        ggb.DrawString(s, fnt, Brushes.Black, 0, 22)
         ggb.DrawString("x", fntmoji, Brushes.Black, len2, 15)
         If b * ee > 0 Then
             s2 = "+" + (b * ee).ToString
@@ -656,8 +656,8 @@ Public Class Form57
         If b * ee = -1 Then
             s2 = "-"
         End If
-        len3 = s2.ToString.Length * 30
-        ggb.DrawString(s2.ToString, fnt, Brushes.Black, len2 + 30, 22)
+        len3 = s2.Length * 30
+        ggb.DrawString(s2, fnt, Brushes.Black, len2 + 30, 22)
         ggb.DrawString("y", fntmoji, Brushes.Black, len2 + 30 + len3, 15)
         ggb.DrawString("=" + (d * b * ee).ToString, fnt, Brushes.Black, len2 + 60 + len3, 22)
         gg2.DrawImage(bunvas, 20, 60, 400, 250)
@@ -784,15 +784,15 @@ Public Class Form57
         If a * -1 = -1 Then
             s = "-"
         End If
-        len2 = s.ToString.Length * 30
-        ggb.DrawString(s.ToString, fnt, Brushes.Black, 0, 22)
+        len2 = s.Length * 30
+        ggb.DrawString(s, fnt, Brushes.Black, 0, 22)
         ggb.DrawString("x", fntmoji, Brushes.Black, len2, 15)
         Dim s2 As String = "+" + b.ToString
         If b = 1 Then
             s2 = "+"
         End If
-        len3 = s2.ToString.Length * 30
-        ggb.DrawString(s2.ToString, fnt, Brushes.Black, len2 + 30, 22)
+        len3 = s2.Length * 30
+        ggb.DrawString(s2, fnt, Brushes.Black, len2 + 30, 22)
         ggb.DrawString("y", fntmoji, Brushes.Black, len2 + 30 + len3, 15)
         ggb.DrawString("=" + (f * b).ToString, fnt, Brushes.Black, len2 + 60 + len3, 22)
         gg2.DrawImage(bunvas, 20, 0, 400, 250)
@@ -804,15 +804,15 @@ Public Class Form57
         If d * -1 = -1 Then
             s = "-"
         End If
-        len2 = s.ToString.Length * 30
-        ggb.DrawString(s.ToString, fnt, Brushes.Black, 0, 22)
+        len2 = s.Length * 30
+        ggb.DrawString(s, fnt, Brushes.Black, 0, 22)
         ggb.DrawString("x", fntmoji, Brushes.Black, len2, 15)
         s2 = "+" + c.ToString
         If c = 1 Then
             s2 = "+"
         End If
-        len3 = s2.ToString.Length * 30
-        ggb.DrawString(s2.ToString, fnt, Brushes.Black, len2 + 30, 22)
+        len3 = s2.Length * 30
+        ggb.DrawString(s2, fnt, Brushes.Black, len2 + 30, 22)
         ggb.DrawString("y", fntmoji, Brushes.Black, len2 + 30 + len3, 15)
         ggb.DrawString("=" + (f * c).ToString, fnt, Brushes.Black, len2 + 60 + len3, 22)
         gg2.DrawImage(bunvas, 20, 60, 400, 250)
@@ -930,15 +930,15 @@ Public Class Form57
         If a * -1 = -1 Then
             s = "-"
         End If
-        len2 = s.ToString.Length * 30
-        ggb.DrawString(s.ToString, fnt, Brushes.Black, 0, 22)
+        len2 = s.Length * 30
+        ggb.DrawString(s, fnt, Brushes.Black, 0, 22)
         ggb.DrawString("x", fntmoji, Brushes.Black, len2, 15)
         Dim s2 As String = "+" + b.ToString
         If b = 1 Then
             s2 = "+"
         End If
-        len3 = s2.ToString.Length * 30
-        ggb.DrawString(s2.ToString, fnt, Brushes.Black, len2 + 30, 22)
+        len3 = s2.Length * 30
+        ggb.DrawString(s2, fnt, Brushes.Black, len2 + 30, 22)
         ggb.DrawString("y", fntmoji, Brushes.Black, len2 + 30 + len3, 15)
         ggb.DrawString("=" + (c * b).ToString, fnt, Brushes.Black, len2 + 60 + len3, 22)
         gg2.DrawImage(bunvas, 20, 0, 400, 250)
